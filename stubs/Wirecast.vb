@@ -31,8 +31,9 @@ Public Class WirecastDocument
                 Dim marker As Char = entry(0)
                 Dim shot As New WirecastShot
                 entry = entry.TrimStart("*"c, "+"c)
-                shot.ID = CInt(entry.Substring(0, entry.IndexOf("=")))
-                shot.Name = entry.Substring(entry.IndexOf("=") + 1)
+                Dim equals As Integer = entry.IndexOf("="c)
+                shot.ID = CInt(entry.Substring(0, equals))
+                shot.Name = entry.Substring(equals + 1)
                 If marker = "*"c Then layer.LiveShotID = shot.ID
                 If marker = "+"c Then layer.PreviewShotID = shot.ID
                 layer.ShotIDs.Add(shot.ID)

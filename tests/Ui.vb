@@ -11,20 +11,18 @@ Imports System.Threading
 ''' </summary>
 Friend Module Ui
     Private ReadOnly work As New BlockingCollection(Of Action)
-    Private ReadOnly worker As Thread = StartWorker()
     Friend DocumentFile, BoardFile As String
 
-    Private Function StartWorker() As Thread
-        Dim t As New Thread(Sub()
-                                For Each job As Action In work.GetConsumingEnumerable()
-                                    job()
-                                Next
-                            End Sub)
-        t.IsBackground = True
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        Return t
-    End Function
+    Sub New()
+        Dim worker As New Thread(Sub()
+                                     For Each job As Action In work.GetConsumingEnumerable()
+                                         job()
+                                     Next
+                                 End Sub)
+        worker.IsBackground = True
+        worker.SetApartmentState(ApartmentState.STA)
+        worker.Start()
+    End Sub
 
     ''' <summary>Runs a test body on the forms' thread and closes the forms that it leaves open.</summary>
     Sub Run(ByVal body As Action)
