@@ -109,13 +109,13 @@ Public Class frmMain
                             Else
                                 LiveShotList = LiveShotList & "," & objLayer.LiveShotID
                             End If
+                        End If
 
-                            If Not objLayer.PreviewShotID = 0 Then
-                                If PreviewShotList = "" Then
-                                    PreviewShotList = objLayer.PreviewShotID
-                                Else
-                                    PreviewShotList = PreviewShotList & "," & objLayer.PreviewShotID
-                                End If
+                        If Not objLayer.PreviewShotID = 0 Then
+                            If PreviewShotList = "" Then
+                                PreviewShotList = objLayer.PreviewShotID
+                            Else
+                                PreviewShotList = PreviewShotList & "," & objLayer.PreviewShotID
                             End If
                         End If
                     Else
@@ -382,8 +382,8 @@ Public Class frmMain
     ''' <summary>
     ''' Builds one character per lamp, lamps 1 to 8 in order: "0" off, "1" program, "2" preview.
     ''' Example: a shot on air assigned to lamp 1, a shot in preview assigned to lamp 3, and the
-    ''' rest idle or unassigned gives "10200000". As a side effect, checkstate recolours pgm1 to
-    ''' pgm8 to match.
+    ''' rest idle or unassigned gives "10200000". As a side effect, pgm1 to pgm8 are recoloured to
+    ''' match.
     ''' </summary>
     Private Sub SetTally(ProgramShot As String, PreviewShot As String)
         Dim myPGM_Array As String(), myPRV_Array As String()
@@ -400,48 +400,64 @@ Public Class frmMain
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_1, pgm1)
         Else
             myText = myText & "0"
+            pgm1.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm1.Text = ""
         End If
 
         If Not Selected_TallyID_2 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_2, pgm2)
         Else
             myText = myText & "0"
+            pgm2.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm2.Text = ""
         End If
 
         If Not Selected_TallyID_3 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_3, pgm3)
         Else
             myText = myText & "0"
+            pgm3.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm3.Text = ""
         End If
 
         If Not Selected_TallyID_4 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_4, pgm4)
         Else
             myText = myText & "0"
+            pgm4.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm4.Text = ""
         End If
 
         If Not Selected_TallyID_5 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_5, pgm5)
         Else
             myText = myText & "0"
+            pgm5.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm5.Text = ""
         End If
 
         If Not Selected_TallyID_6 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_6, pgm6)
         Else
             myText = myText & "0"
+            pgm6.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm6.Text = ""
         End If
 
         If Not Selected_TallyID_7 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_7, pgm7)
         Else
             myText = myText & "0"
+            pgm7.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm7.Text = ""
         End If
 
         If Not Selected_TallyID_8 Is Nothing Then
             myText = myText & checkstate(myPGM_Array, myPRV_Array, Selected_TallyID_8, pgm8)
         Else
             myText = myText & "0"
+            pgm8.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
+            pgm8.Text = ""
         End If
 
         ' The board is written only when the eight-character state differs from what was last
@@ -540,8 +556,8 @@ Public Class frmMain
     ''' board.
     ''' </summary>
     Private Sub StopTimer()
-        MsgBox("Timer Stopped")
         Timer1.Enabled = False
+        MsgBox("Timer Stopped")
         btnRefresh.Visible = True
         btnRefresh.Enabled = True
         pgm1.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
@@ -785,7 +801,8 @@ Public Class frmMain
         Dim duplicates As Boolean = False
         Dim DupShotName As String = ""
         ' Works on the bare names from the last LoadShots, so RefreshShots has to run first, as
-        ' both save handlers do.
+        ' both save handlers do. With no shots loaded yet there is nothing to compare.
+        If myShotName_Basic Is Nothing Then Return False
         Dim sortedList = (myShotName_Basic.GroupBy(Function(v) v) _
                   .Where(Function(g) g.Count() > 1) _
                   .Select(Function(g) g.Key)).ToArray()

@@ -39,9 +39,11 @@ Public Class DialogTests
                 Assert.Equal("Multiple Shots Assigned... (click to view)", Main.btnTally2.Text)
                 Assert.Equal({"2", "4"}, Main.Selected_TallyID_2)
 
+                Assert.True(Pump(Function() Main.pgm2.Text = "PROGRAM"))
                 Answer(Sub() Main.btnTally2.PerformClick(), Choose(listed, False))
                 Assert.Equal("Not Assigned", Main.btnTally2.Text)
                 Assert.Null(Main.Selected_TallyID_2)
+                Assert.True(Pump(Function() Main.pgm2.Text = ""))
             End Sub)
     End Sub
 
@@ -132,6 +134,16 @@ Public Class DialogTests
                 Start("*2=Camera 1,3=Camera 1")
                 Dim messages As List(Of String) = Answer(Sub() Main.SaveToolStripMenuItem.PerformClick())
                 Assert.StartsWith("Unable to Save Configuration.", messages.Single())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWithoutWirecastWritesTheUnassignedLayout()
+        Run(Sub()
+                Start(Nothing)
+                Dim layout As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".tlx")
+                Assert.Empty(Answer(Sub() Main.SaveToolStripMenuItem.PerformClick(), FileName(layout)))
+                Assert.Equal({"1|", "2|", "3|", "4|", "5|", "6|", "7|", "8|", ""}, Split(File.ReadAllText(layout), vbCrLf))
             End Sub)
     End Sub
 

@@ -40,7 +40,10 @@ Public Class TallyTests
                 Assert.Equal(Color.LimeGreen, Main.pgm1.BackColor)
                 Assert.Equal({"01", "D1", "02", "22"}, Board().Skip(32).Take(4))
 
+                ' Shot 2 stays in preview with nothing live on its layer: no change, so nothing is sent.
+                WriteDocument("+2=Camera 1,3=Camera 2")
                 Pump(Function() False, 600)
+                Assert.Equal("PREVIEW", Main.pgm1.Text)
                 Assert.Equal(48, Board().Length)
                 Assert.Equal("", Main.pgm2.Text)
             End Sub)
