@@ -59,7 +59,7 @@ Public Class frmMain
     ''' Polling starts only when Wirecast is found here; otherwise this handler leaves the timer
     ''' off.
     ''' </summary>
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DefaultFormName = Me.Text
         Me.Text = DefaultFormName & VersionInfo
         objWirecast = GetWirecast()
@@ -326,7 +326,7 @@ Public Class frmMain
         Dim Layer As Integer = 1
         Dim ShotID As Integer
         Dim ShotName As String
-        Dim CurrentLayer As Integer = 1
+        Dim ShotIndex As Integer = 1
         Dim ItemCount As Integer = 0
         Dim dt As New DataTable
         dt.Columns.Add("ID")
@@ -343,8 +343,8 @@ Public Class frmMain
 
                     If Not objLayer Is Nothing Then
                         'Cycle through shots
-                        For CurrentLayer = 1 To objLayer.shotcount
-                            ShotID = CInt(objLayer.ShotIDByIndex(CurrentLayer))
+                        For ShotIndex = 1 To objLayer.shotcount
+                            ShotID = CInt(objLayer.ShotIDByIndex(ShotIndex))
 
                             objShot = objDocument.ShotbyShotID(ShotID)
                             ShotName = "Layer " & Layer & ":" & objShot.name
@@ -491,13 +491,13 @@ Public Class frmMain
 
     ''' <summary>
     ''' Program wins over preview, because preview is searched only when no assigned shot is live.
-    ''' The result comes back as the text "0", "1" or "2" because myInt is a String. Matching is by
+    ''' The result comes back as the text "0", "1" or "2" because myState is a String. Matching is by
     ''' exact string, so the assigned IDs and the IDs read from the layers must be written the same
     ''' way.
     ''' </summary>
     Private Function checkstate(pgmArray As String(), prvArray As String(), myArray As String(), pgm As Button) As String
         Dim ShotText As String
-        Dim myInt As String = 0
+        Dim myState As String = 0
         Dim ActualText As String = ""
         Dim btnText As String = ""
         If Not myArray Is Nothing And Not myArray.Count = 0 Then
@@ -508,21 +508,21 @@ Public Class frmMain
                     If pgmArray.Contains(ShotText) Then
                         pgm.BackColor = Color.Red
                         pgm.Text = "PROGRAM"
-                        myInt = 1
+                        myState = 1
                         Exit For
                     End If
 
                 End If
             Next
 
-            If myInt = 0 Then
+            If myState = 0 Then
                 For Each ShotText In myArray
                     If Not prvArray Is Nothing And Not prvArray.Count = 0 Then
 
                         If prvArray.Contains(ShotText) Then
                             pgm.BackColor = Color.LimeGreen
                             pgm.Text = "PREVIEW"
-                            myInt = 2
+                            myState = 2
                             Exit For
                         End If
 
@@ -530,7 +530,7 @@ Public Class frmMain
                 Next
             End If
 
-            If myInt = 0 Then
+            If myState = 0 Then
                 pgm.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
                 pgm.Text = ""
             End If
@@ -539,7 +539,7 @@ Public Class frmMain
             pgm.Text = ""
         End If
 
-        Return myInt
+        Return myState
 
     End Function
 
@@ -803,16 +803,16 @@ Public Class frmMain
         ' Works on the bare names from the last LoadShots, so RefreshShots has to run first, as
         ' both save handlers do. With no shots loaded yet there is nothing to compare.
         If myShotName_Basic Is Nothing Then Return False
-        Dim sortedList = (myShotName_Basic.GroupBy(Function(v) v) _
+        Dim repeatedNames = (myShotName_Basic.GroupBy(Function(v) v) _
                   .Where(Function(g) g.Count() > 1) _
                   .Select(Function(g) g.Key)).ToArray()
 
         ' With no repeated names the array is empty, UBound is -1 and the loop body never runs, so
         ' the result is False.
-        For P = 0 To UBound(sortedList)
+        For P = 0 To UBound(repeatedNames)
 
             ' Repeats of "Clear Layer" do not count as duplicates.
-            If Not sortedList(P) = "Clear Layer" Then
+            If Not repeatedNames(P) = "Clear Layer" Then
                 duplicates = True
                 Exit For
             End If
@@ -974,19 +974,19 @@ Public Class frmMain
     Private Function ConvertToShotIDs(ByVal ShotString As String) As String
         Dim p As Integer
         Dim myArray As String()
-        Dim myShotID As Integer
+        Dim ShotID As Integer
         Dim myString As String = ""
 
         If Not ShotString = "" Then
             myArray = Split(ShotString, "|")
             For p = 0 To UBound(myArray)
-                myShotID = GetShotIDByName(myArray(p))
+                ShotID = GetShotIDByName(myArray(p))
 
-                If myShotID > 1 Then
+                If ShotID > 1 Then
                     If Not myString = "" Then
                         myString = myString & "|"
                     End If
-                    myString = myString & myShotID
+                    myString = myString & ShotID
                 End If
             Next
         End If
