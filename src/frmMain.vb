@@ -65,7 +65,7 @@ Public Class frmMain
         objWirecast = GetWirecast()
 
         If Not (objWirecast Is Nothing) Then
-            Dim blnLoadShots As Boolean = LoadShots()
+            LoadShots()
             Timer1.Enabled = True
             Timer1.Start()
         Else
@@ -89,10 +89,7 @@ Public Class frmMain
     ''' the timer and shows a message, and btnRefresh restarts it.
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        Dim d As Integer = 0
-        Dim LiveShotID As String
         Dim objLayer As Object = Nothing
-        Dim CurrentLayer As Integer = 0
         Dim LiveShotList As String = ""
         Dim PreviewShotList As String = ""
 
@@ -146,7 +143,6 @@ Public Class frmMain
     ''' </summary>
     Private Sub chkLock_CheckedChanged(sender As Object, e As EventArgs) Handles chkLock.CheckedChanged
         Dim ContinueWLogic As Boolean = True
-        Dim blnLoadShots As Boolean = True
         ' Starts True so the lock applies directly when no password is required or one is already
         ' set.
         Dim CreatePWD As Boolean = True
@@ -309,7 +305,7 @@ Public Class frmMain
         End If
 
         If Not objWirecast Is Nothing Then
-            Dim blnLoadShots As Boolean = LoadShots()
+            LoadShots()
         End If
     End Sub
 
@@ -328,9 +324,6 @@ Public Class frmMain
         Dim ShotName As String
         Dim ShotIndex As Integer = 1
         Dim ItemCount As Integer = 0
-        Dim dt As New DataTable
-        dt.Columns.Add("ID")
-        dt.Columns.Add("Name")
 
         If Not objWirecast Is Nothing Then
 
@@ -388,8 +381,6 @@ Public Class frmMain
     Private Sub SetTally(ProgramShot As String, PreviewShot As String)
         Dim myPGM_Array As String(), myPRV_Array As String()
         Dim myText As String = ""
-        Dim pgmState As String = ""
-        Dim prvState As String = ""
 
         ' Splitting an empty list gives one empty element, which matches no assigned ID, so with
         ' nothing live every lamp falls through to off.
@@ -498,8 +489,6 @@ Public Class frmMain
     Private Function checkstate(pgmArray As String(), prvArray As String(), myArray As String(), pgm As Button) As String
         Dim ShotText As String
         Dim myState As String = 0
-        Dim ActualText As String = ""
-        Dim btnText As String = ""
         If Not myArray Is Nothing And Not myArray.Count = 0 Then
 
             For Each ShotText In myArray
@@ -764,7 +753,6 @@ Public Class frmMain
     ''' </summary>
     Public Function GetTallySettings() As String
         Dim myText As String = ""
-        Dim myValue As String = ""
         myText = myText & "1" & GetSelectedTallys(Selected_TallyID_1) & vbNewLine
         myText = myText & "2" & GetSelectedTallys(Selected_TallyID_2) & vbNewLine
         myText = myText & "3" & GetSelectedTallys(Selected_TallyID_3) & vbNewLine
@@ -799,7 +787,6 @@ Public Class frmMain
     Private Function DuplicateShotsExist() As Boolean
         Dim P As Integer = 0
         Dim duplicates As Boolean = False
-        Dim DupShotName As String = ""
         ' Works on the bare names from the last LoadShots, so RefreshShots has to run first, as
         ' both save handlers do. With no shots loaded yet there is nothing to compare.
         If myShotName_Basic Is Nothing Then Return False
