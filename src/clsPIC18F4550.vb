@@ -15,8 +15,8 @@ Public Class clsPIC18F4550
     Public Sub Main()
         ' A command byte is a base plus the camera number, where the camera number is the
         ' character index + 1. For example, code 1 at index 2 sends &H23 and then &HB3.
-        Const PrevBase As Integer = &HB0
-        Const PrevAltBase As Integer = &HD0
+        Const RedBase As Integer = &HB0
+        Const GreenBase As Integer = &HD0
         Dim byteValue As Int32
 
         Dim elapsedTimer As Stopwatch = Stopwatch.StartNew()
@@ -25,8 +25,8 @@ Public Class clsPIC18F4550
         theReferenceUsbDevice = New usbReferenceDevice(VID, PID)
         theReferenceUsbDevice.findTargetDevice()
 
-        ' Count on a String counts its characters, so an empty string goes to the error log.
-        If CommandLineArgs.Count <> 0 Then
+        ' An empty string goes to the error log.
+        If CommandLineArgs.Length <> 0 Then
             Dim InputString As String = CommandLineArgs
             ' Only the first 30 cameras are used, which keeps the largest byte, &HD0 + 30 = &HEE,
             ' within Byte range.
@@ -34,11 +34,10 @@ Public Class clsPIC18F4550
                 InputString = InputString.Substring(0, 30)
             End If
 
-            Dim inputLen As String = Trim(InputString.Length)
             WriteStringToFile("Input String: " & InputString)
 
             If theReferenceUsbDevice.isDeviceAttached Then
-                For thisChar As Integer = 0 To CInt(inputLen) - 1
+                For thisChar As Integer = 0 To InputString.Length - 1
                     byteValue = InputString.Substring(thisChar, 1)
                     ' Nothing is sent for a camera whose code is outside 0 to 7.
                     If (byteValue < 0 Or byteValue > 7) Then
@@ -54,31 +53,31 @@ Public Class clsPIC18F4550
                             Case 1
                                 'Red
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(&H20 + thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(RedBase + thisChar + 1))
                             Case 2
                                 'Green
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevAltBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(GreenBase + thisChar + 1))
                             Case 3
                                 'Yellow
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(&H20 + thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(RedBase + thisChar + 1))
                             Case 4
                                 'Blue
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(&H20 + thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(RedBase + thisChar + 1))
                             Case 5
                                 'Purple
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(&H20 + thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(RedBase + thisChar + 1))
                             Case 6
                                 'Cyan
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(&H20 + thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(RedBase + thisChar + 1))
                             Case 7
                                 'White
                                 theReferenceUsbDevice.SendCommand(Convert.ToByte(&H20 + thisChar + 1))
-                                theReferenceUsbDevice.SendCommand(Convert.ToByte(PrevBase + thisChar + 1))
+                                theReferenceUsbDevice.SendCommand(Convert.ToByte(RedBase + thisChar + 1))
                         End Select
                     End If
                 Next
