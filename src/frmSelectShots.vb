@@ -7,8 +7,8 @@ Public Class frmSelectShots
     ''' Shows the dialog modally for tally 1 to 8. Returns the checked count from the last OK and
     ''' sets TallyName to the comma-joined names.
     ''' </summary>
-    Public Function ShowSelectTally(ByVal TallyNUmber As Integer, ByRef TallyName As String)
-        SelectedTally = TallyNUmber
+    Public Function ShowSelectTally(ByVal TallyNumber As Integer, ByRef TallyName As String)
+        SelectedTally = TallyNumber
         Me.ShowDialog()
         TallyName = TallyString
         Return TallyCount
@@ -101,86 +101,86 @@ Public Class frmSelectShots
 
     Private Sub btnOKay_Click(sender As Object, e As EventArgs) Handles btnOKay.Click
         Dim i As Integer
-        Dim sS As String = ""
-        Dim sD As String = ""
+        Dim sNames As String = ""
+        Dim sIDs As String = ""
         TallyCount = 0
         ' Only listed rows are read, so the stored selection is rebuilt from the shots shown now.
         For i = 0 To dgShots.Rows.Count - 1
             ' EditedFormattedValue also counts a box that was clicked but not yet committed by the
             ' grid.
             If dgShots.Item(0, i).EditedFormattedValue = True Then
-                If sS <> "" Then sS = sS & ", "
-                sS = sS & dgShots.Item(2, i).Value
-                ' For example, checked IDs 3 and 7 named A and B give sD "3|7" and sS "A, B".
-                If sD <> "" Then sD = sD & "|"
-                sD = sD & dgShots.Item(1, i).Value
+                If sNames <> "" Then sNames = sNames & ", "
+                sNames = sNames & dgShots.Item(2, i).Value
+                ' For example, checked IDs 3 and 7 named A and B give sIDs "3|7" and sNames "A, B".
+                If sIDs <> "" Then sIDs = sIDs & "|"
+                sIDs = sIDs & dgShots.Item(1, i).Value
                 TallyCount = TallyCount + 1
             End If
         Next
-        TallyString = sS
+        TallyString = sNames
         Select Case SelectedTally
             Case 1
                 ' When nothing is checked, Nothing is stored, and ShowSelectedShots reads that as
                 ' no selection.
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_1 = Split(sD, "|")
-                    frmMain.Selected_TallyName_1 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_1 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_1 = sNames
                 Else
                     frmMain.Selected_TallyID_1 = Nothing
                     frmMain.Selected_TallyName_1 = ""
                 End If
             Case 2
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_2 = Split(sD, "|")
-                    frmMain.Selected_TallyName_2 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_2 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_2 = sNames
                 Else
                     frmMain.Selected_TallyID_2 = Nothing
                     frmMain.Selected_TallyName_2 = ""
                 End If
             Case 3
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_3 = Split(sD, "|")
-                    frmMain.Selected_TallyName_3 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_3 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_3 = sNames
                 Else
                     frmMain.Selected_TallyID_3 = Nothing
                     frmMain.Selected_TallyName_3 = ""
                 End If
             Case 4
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_4 = Split(sD, "|")
-                    frmMain.Selected_TallyName_4 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_4 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_4 = sNames
                 Else
                     frmMain.Selected_TallyID_4 = Nothing
                     frmMain.Selected_TallyName_4 = ""
                 End If
             Case 5
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_5 = Split(sD, "|")
-                    frmMain.Selected_TallyName_5 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_5 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_5 = sNames
                 Else
                     frmMain.Selected_TallyID_5 = Nothing
                     frmMain.Selected_TallyName_5 = ""
                 End If
             Case 6
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_6 = Split(sD, "|")
-                    frmMain.Selected_TallyName_6 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_6 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_6 = sNames
                 Else
                     frmMain.Selected_TallyID_6 = Nothing
                     frmMain.Selected_TallyName_6 = ""
                 End If
             Case 7
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_7 = Split(sD, "|")
-                    frmMain.Selected_TallyName_7 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_7 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_7 = sNames
                 Else
                     frmMain.Selected_TallyID_7 = Nothing
                     frmMain.Selected_TallyName_7 = ""
                 End If
             Case 8
-                If sD <> "" Then
-                    frmMain.Selected_TallyID_8 = Split(sD, "|")
-                    frmMain.Selected_TallyName_8 = sS
+                If sIDs <> "" Then
+                    frmMain.Selected_TallyID_8 = Split(sIDs, "|")
+                    frmMain.Selected_TallyName_8 = sNames
                 Else
                     frmMain.Selected_TallyID_8 = Nothing
                     frmMain.Selected_TallyName_8 = ""
