@@ -28,8 +28,8 @@ Public Class clsPIC18F4550
         ' An empty string goes to the error log.
         If CommandLineArgs.Length <> 0 Then
             Dim InputString As String = CommandLineArgs
-            ' Only the first 30 cameras are used, which keeps the largest byte, &HD0 + 30 = &HEE,
-            ' within Byte range.
+            ' Only the first 30 cameras are used, which keeps the largest byte,
+            ' GreenBase + 30 = &HEE, within Byte range.
             If InputString.Length >= 30 Then
                 InputString = InputString.Substring(0, 30)
             End If

@@ -482,9 +482,9 @@ Public Class frmMain
 
     ''' <summary>
     ''' Program wins over preview, because preview is searched only when no assigned shot is live.
-    ''' The result comes back as the text "0", "1" or "2" because myState is a String. Matching is by
-    ''' exact string, so the assigned IDs and the IDs read from the layers must be written the same
-    ''' way.
+    ''' The result comes back as the text "0", "1" or "2" because myState is a String. Matching is
+    ''' by exact string, so the assigned IDs and the IDs read from the layers must be written the
+    ''' same way.
     ''' </summary>
     Private Function checkstate(pgmArray As String(), prvArray As String(), myArray As String(), pgm As Button) As String
         Dim ShotText As String
